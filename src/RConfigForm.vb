@@ -4,7 +4,7 @@ Public Class RConfigForm
     Private Shared ReadOnly SETTING_PATH_SB As New Text.StringBuilder(SETTING_PATH)
     Private Sub RConfigForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim programFilesPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
-        Dim defaultRPath As String = FileIO.FileSystem.CombinePath(programFilesPath, "R")
+        Dim defaultRPath As String = Path.Combine(programFilesPath, "R")
         If FileIO.FileSystem.DirectoryExists(defaultRPath) Then
             RPathOpenFileDialog.InitialDirectory = defaultRPath
         Else
