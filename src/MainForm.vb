@@ -1,5 +1,10 @@
 Imports System.IO
 Public Class MainForm
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        RConfigForm.Init()
+        ShinyConfigForm.Init()
+    End Sub
+
     ''' <summary>
     ''' Finds the newest R under {ProgramFiles}\R: the R-x.y.z folder with the highest version whose
     ''' bin\R.exe exists. Sets My.Settings.RPath to that R.exe and marks it OK.

@@ -48,6 +48,14 @@ Public Class ShinyConfigForm
         Util.WritePrivateProfileString("Shiny", "launch.browser", My.Settings.LaunchBrowser, SETTING_PATH_SB)
     End Sub
 
+    ''' <summary>
+    ''' Writes a picked entry to its bound setting: Mono raises no TextChanged when the selection of a
+    ''' DropDownList changes, so the Text binding alone misses it.
+    ''' </summary>
+    Private Sub ComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AppDirComboBox.SelectedIndexChanged, LaunchBrowserComboBox.SelectedIndexChanged
+        DirectCast(sender, ComboBox).DataBindings("Text").WriteValue()
+    End Sub
+
     Private Sub ShinyCloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShinyCloseButton.Click
         Me.Close()
     End Sub
