@@ -32,6 +32,9 @@ Public Class RConfigForm
             ' flag.
             My.Settings.RPath = RPathOpenFileDialog.FileName
             My.Settings.isOKRPath = True
+            ' Mono's bindings don't follow changes of My.Settings, so the open dialog's box reads the
+            ' path again.
+            Me.RpathTextBox.DataBindings("Text").ReadValue()
         End If
     End Sub
     ''' <summary>
