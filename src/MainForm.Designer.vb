@@ -24,6 +24,7 @@ Partial Class MainForm
     Private Sub InitializeComponent()
         Me.RSetupButton = New System.Windows.Forms.Button
         Me.ShinySetupButton = New System.Windows.Forms.Button
+        Me.RunButton = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'RSetupButton
@@ -44,11 +45,21 @@ Partial Class MainForm
         Me.ShinySetupButton.Text = "Shiny Setup"
         Me.ShinySetupButton.UseVisualStyleBackColor = True
         '
+        'RunButton
+        '
+        Me.RunButton.Location = New System.Drawing.Point(142, 48)
+        Me.RunButton.Name = "RunButton"
+        Me.RunButton.Size = New System.Drawing.Size(130, 30)
+        Me.RunButton.TabIndex = 2
+        Me.RunButton.Text = "Run"
+        Me.RunButton.UseVisualStyleBackColor = True
+        '
         'MainForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(284, 90)
+        Me.Controls.Add(Me.RunButton)
         Me.Controls.Add(Me.ShinySetupButton)
         Me.Controls.Add(Me.RSetupButton)
         Me.Name = "MainForm"
@@ -58,4 +69,5 @@ Partial Class MainForm
     End Sub
     Friend WithEvents RSetupButton As System.Windows.Forms.Button
     Friend WithEvents ShinySetupButton As System.Windows.Forms.Button
+    Friend WithEvents RunButton As System.Windows.Forms.Button
 End Class

@@ -12,6 +12,8 @@ Public MustInherit Class FormsTest
         Directory.CreateDirectory(WorkDir)
         Directory.SetCurrentDirectory(WorkDir)
         OpenShiny.My.MySettings.Default.Reset()
+        ' The start searches for R only in the tests that switch the search on.
+        OpenShiny.My.MySettings.Default.isAutoRPath = False
     End Sub
 
     Friend ReadOnly Property Settings As OpenShiny.My.MySettings
@@ -27,15 +29,16 @@ Public MustInherit Class FormsTest
     End Property
 
     ''' <summary>
-    ''' Closes the form once it shows, so that a ShowDialog returns to the test.
+    ''' Runs the action once the form shows, so that a test can act in, or close, a modal dialog.
     ''' </summary>
-    Protected Shared Sub CloseWhenShown(form As Form)
-        Dim handler As EventHandler = Nothing
-        handler = Sub(sender, e)
-                      RemoveHandler form.Shown, handler
-                      form.Close()
-                  End Sub
-        AddHandler form.Shown, handler
+    Protected Shared Sub WhenShown(form As Form, action As Action)
+        Dim timer As New Timer With {.Interval = 10}
+        AddHandler timer.Tick, Sub()
+                                   If Not form.Visible Then Return
+                                   timer.Dispose()
+                                   action()
+                               End Sub
+        timer.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

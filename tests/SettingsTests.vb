@@ -1,40 +1,12 @@
 Public Class SettingsTests
     Inherits FormsTest
 
-    ''' <summary>
-    ''' Starts the program's main window again with default settings, so that its Load reads the ini files.
-    ''' </summary>
-    Private Sub Restart()
-        Dispose()
-        Settings.Reset()
-        Forms.MainForm.Show()
-    End Sub
-
     <Fact>
-    Public Sub RStoreWritesIniThatTheStartReadsBack()
+    Public Sub StoredSettingsAreLoadedAtStart()
+        Directory.CreateDirectory("app1")
         Forms.RConfigForm.Show()
-        Settings.isAutoRPath = False
         Settings.RPath = "/opt/R ü/bin/R.exe"
         Forms.RConfigForm.RPathStoreButton.PerformClick()
-        Assert.True(File.Exists(Path.Combine(OpenShiny.MyConst.SettingDir, "RPathSettings.ini")))
-        Restart()
-        Assert.False(Settings.isAutoRPath)
-        Assert.Equal("/opt/R ü/bin/R.exe", Settings.RPath)
-    End Sub
-
-    <Fact>
-    Public Sub RInitReadsAMissingAutoRPathAsTrue()
-        Directory.CreateDirectory(OpenShiny.MyConst.SettingDir)
-        File.WriteAllText(Path.Combine(OpenShiny.MyConst.SettingDir, "RPathSettings.ini"), "[rpath]" & vbLf & " rpath = /usr/bin/R " & vbLf)
-        Settings.isAutoRPath = False
-        Forms.RConfigForm.Init()
-        Assert.True(Settings.isAutoRPath)
-        Assert.Equal("/usr/bin/R", Settings.RPath)
-    End Sub
-
-    <Fact>
-    Public Sub ShinyStoreWritesIniThatTheStartReadsBack()
-        Directory.CreateDirectory("app1")
         Forms.ShinyConfigForm.Show()
         Forms.ShinyConfigForm.AppDirComboBox.SelectedItem = "app1"
         Forms.ShinyConfigForm.PortNumericUpDown.Value = 8123
@@ -42,11 +14,27 @@ Public Class SettingsTests
         Forms.ShinyConfigForm.ShinyStoreButton.PerformClick()
         Forms.ShinyConfigForm.PortNumericUpDown.Value = 8124
         Forms.ShinyConfigForm.ShinyStoreButton.PerformClick()
+        Assert.True(File.Exists(Path.Combine(OpenShiny.MyConst.SettingDir, "RPathSettings.ini")))
         Assert.True(File.Exists(Path.Combine(OpenShiny.MyConst.SettingDir, "ShinySettings.ini")))
-        Restart()
+
+        ' A restart: new forms and the settings' defaults, then the main window's Load.
+        Dispose()
+        Settings.Reset()
+        Forms.MainForm.Show()
+        Assert.False(Settings.isAutoRPath)
+        Assert.Equal("/opt/R ü/bin/R.exe", Settings.RPath)
         Assert.Equal("app1", Settings.AppDir)
         Assert.Equal(8124D, Settings.Port)
         Assert.Equal("FALSE", Settings.LaunchBrowser)
+    End Sub
+
+    <Fact>
+    Public Sub RInitReadsAMissingAutoRPathAsTrue()
+        Directory.CreateDirectory(OpenShiny.MyConst.SettingDir)
+        File.WriteAllText(Path.Combine(OpenShiny.MyConst.SettingDir, "RPathSettings.ini"), "[rpath]" & vbLf & " rpath = /usr/bin/R " & vbLf)
+        Forms.RConfigForm.Init()
+        Assert.True(Settings.isAutoRPath)
+        Assert.Equal("/usr/bin/R", Settings.RPath)
     End Sub
 
     <Fact>

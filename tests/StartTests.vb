@@ -4,7 +4,7 @@ Public Class StartTests
     <Fact>
     Public Sub RSetupOpensFromMainWindowWithInfoText()
         Forms.MainForm.Show()
-        CloseWhenShown(Forms.RConfigForm)
+        WhenShown(Forms.RConfigForm, AddressOf Forms.RConfigForm.Close)
         Forms.MainForm.RSetupButton.PerformClick()
         Assert.Contains("http://www.r-project.org/", Forms.RConfigForm.RPathInfoTextBox.Text)
     End Sub
@@ -15,7 +15,7 @@ Public Class StartTests
         Directory.CreateDirectory("app2")
         Directory.CreateDirectory(OpenShiny.MyConst.SettingDir)
         Forms.MainForm.Show()
-        CloseWhenShown(Forms.ShinyConfigForm)
+        WhenShown(Forms.ShinyConfigForm, AddressOf Forms.ShinyConfigForm.Close)
         Forms.MainForm.ShinySetupButton.PerformClick()
         Assert.Equal(New Object() {"", "app1", "app2"}, Forms.ShinyConfigForm.AppDirComboBox.Items.Cast(Of Object).OrderBy(Function(item) item).ToArray())
     End Sub
