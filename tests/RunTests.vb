@@ -14,16 +14,6 @@ Public Class RunTests
     End Sub
 
     <Fact>
-    Public Sub StartTakesTheRItFinds()
-        Directory.CreateDirectory(Path.Combine("R", "R-4.3.1", "bin"))
-        File.WriteAllText(Path.Combine("R", "R-4.3.1", "bin", "R.exe"), "")
-        Settings.isAutoRPath = True
-        Forms.MainForm.Show()
-        Assert.Equal(Path.GetFullPath(Path.Combine("R", "R-4.3.1", "bin", "R.exe")), Settings.RPath)
-        Assert.True(Settings.isOKRPath)
-    End Sub
-
-    <Fact>
     Public Sub RSetupOKWithNoRUnchecksAndLocksTheSearch()
         Forms.MainForm.Show()
         Settings.isAutoRPath = True

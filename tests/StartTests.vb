@@ -21,13 +21,14 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub FindRPathPicksTheNewestRWithRExe()
+    Public Sub StartTakesTheNewestRWithRExe()
         For Each version As String In {"4.9.0", "4.10.1", "5.0.0"}
             Directory.CreateDirectory(Path.Combine("R", "R-" & version, "bin"))
         Next
         File.WriteAllText(Path.Combine("R", "R-4.9.0", "bin", "R.exe"), "")
         File.WriteAllText(Path.Combine("R", "R-4.10.1", "bin", "R.exe"), "")
-        OpenShiny.MainForm.FindRPath()
+        Settings.isAutoRPath = True
+        Forms.MainForm.Show()
         Assert.Equal(Path.GetFullPath(Path.Combine("R", "R-4.10.1", "bin", "R.exe")), Settings.RPath)
         Assert.True(Settings.isOKRPath)
     End Sub
