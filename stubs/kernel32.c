@@ -1,6 +1,7 @@
 /* Stand-in for Windows' kernel32 ini functions (GetPrivateProfileIntW, GetPrivateProfileStringW,
  * WritePrivateProfileStringW), which Util declares. Mono hands Util's String arguments over as
- * UTF-8 (VB declares them VBByRefStr) and its StringBuilders as UTF-16; the file is kept in UTF-8. Build: gcc -shared -fPIC -o stubs/libkernel32.so stubs/kernel32.c */
+ * UTF-8 (VB declares them VBByRefStr) and its StringBuilders as UTF-16; the file is kept in UTF-8.
+ * Build: gcc -shared -fPIC -o stubs/libkernel32.so stubs/kernel32.c */
 #define _GNU_SOURCE
 #include <ctype.h>
 #include <stdint.h>
