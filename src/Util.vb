@@ -21,9 +21,8 @@ Public Class Util
     ByVal lpString As String, ByVal lpFileName As StringBuilder) As Integer
 
     Public Shared Sub CreateSettingFolderIfNotExists()
-        Dim SavedFolder As String = MyConst.SettingDir
-        If Not FileIO.FileSystem.DirectoryExists(SavedFolder) Then
-            FileIO.FileSystem.CreateDirectory(SavedFolder)
+        If Not FileIO.FileSystem.DirectoryExists(MyConst.SettingDir) Then
+            FileIO.FileSystem.CreateDirectory(MyConst.SettingDir)
         End If
 
     End Sub
@@ -41,12 +40,10 @@ Public Class Util
         Dim buf As StringBuilder = New StringBuilder(bufferSize)
         ' Windows copies at most Capacity minus one characters, so a longer value comes back cut
         ' short.
-        Dim copiedLength As Integer = Util.GetPrivateProfileString(lpApplicationName, lpKeyName, lpDefault, buf, _
-            Convert.ToUInt32(buf.Capacity), New StringBuilder(lpFileName))
+        Util.GetPrivateProfileString(lpApplicationName, lpKeyName, lpDefault, buf, _
+            buf.Capacity, New StringBuilder(lpFileName))
 
-        Dim ret As String = buf.ToString()
-
-        Return ret
+        Return buf.ToString()
 
     End Function
 
