@@ -26,8 +26,7 @@ Public Class RConfigForm
         My.Settings.RPath = Util.GetIniString("RPath", "RPath", "", SETTING_PATH)
     End Sub
     Private Sub RPathButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RPathButton.Click
-        Dim dr As DialogResult = RPathOpenFileDialog.ShowDialog
-        If dr = Windows.Forms.DialogResult.OK Then
+        If RPathOpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Only an OK result changes the path. Cancel keeps the previous path and isOKRPath
             ' flag.
             My.Settings.RPath = RPathOpenFileDialog.FileName

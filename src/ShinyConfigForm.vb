@@ -1,4 +1,3 @@
-Imports System.Collections.ObjectModel
 Public Class ShinyConfigForm
     Private Shared ReadOnly SETTING_PATH As String = FileIO.FileSystem.CombinePath(MyConst.SettingDir, "ShinySettings.ini")
     Private Shared ReadOnly SETTING_PATH_SB As New Text.StringBuilder(SETTING_PATH)
@@ -15,8 +14,7 @@ Public Class ShinyConfigForm
         End If
         ' Only folder names under the current directory are listed, so AppDir stays relative. The
         ' Contains check keeps a repeated Load from adding duplicates.
-        Dim dirs As ReadOnlyCollection(Of String) = FileIO.FileSystem.GetDirectories(FileIO.FileSystem.CurrentDirectory)
-        For Each dir As String In dirs
+        For Each dir As String In FileIO.FileSystem.GetDirectories(FileIO.FileSystem.CurrentDirectory)
             Dim dirName As String = FileIO.FileSystem.GetName(dir)
             ' exclude dir should not needed to select
             If dirName = MyConst.SettingDir Then Continue For
