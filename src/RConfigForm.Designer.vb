@@ -28,7 +28,7 @@ Partial Class RConfigForm
         Me.RPathOpenFileDialog = New System.Windows.Forms.OpenFileDialog
         Me.RPathStoreButton = New System.Windows.Forms.Button
         Me.RPathAutoCheckBox = New System.Windows.Forms.CheckBox
-        Me.RpathTextBox = New System.Windows.Forms.TextBox
+        Me.RPathTextBox = New System.Windows.Forms.TextBox
         Me.RPathCloseButton = New System.Windows.Forms.Button
         Me.RPathInfoTextBox = New System.Windows.Forms.RichTextBox
         Me.SuspendLayout()
@@ -78,18 +78,18 @@ Partial Class RConfigForm
         Me.RPathAutoCheckBox.Text = "Find the newest automatically"
         Me.RPathAutoCheckBox.UseVisualStyleBackColor = True
         '
-        'RpathTextBox
+        'RPathTextBox
         '
-        Me.RpathTextBox.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.RPathTextBox.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RpathTextBox.BackColor = System.Drawing.SystemColors.Window
-        Me.RpathTextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", My.MySettings.Default, "RPath", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.RpathTextBox.Location = New System.Drawing.Point(12, 24)
-        Me.RpathTextBox.Name = "RpathTextBox"
-        Me.RpathTextBox.ReadOnly = True
-        Me.RpathTextBox.Size = New System.Drawing.Size(260, 19)
-        Me.RpathTextBox.TabIndex = 3
-        Me.RpathTextBox.Text = My.MySettings.Default.RPath
+        Me.RPathTextBox.BackColor = System.Drawing.SystemColors.Window
+        Me.RPathTextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", My.MySettings.Default, "RPath", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.RPathTextBox.Location = New System.Drawing.Point(12, 24)
+        Me.RPathTextBox.Name = "RPathTextBox"
+        Me.RPathTextBox.ReadOnly = True
+        Me.RPathTextBox.Size = New System.Drawing.Size(260, 19)
+        Me.RPathTextBox.TabIndex = 3
+        Me.RPathTextBox.Text = My.MySettings.Default.RPath
         '
         'RPathCloseButton
         '
@@ -120,7 +120,7 @@ Partial Class RConfigForm
         Me.Controls.Add(Me.RPathStoreButton)
         Me.Controls.Add(Me.RPathAutoCheckBox)
         Me.Controls.Add(Me.RPathButton)
-        Me.Controls.Add(Me.RpathTextBox)
+        Me.Controls.Add(Me.RPathTextBox)
         Me.Controls.Add(Me.RPathLabel)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximumSize = New System.Drawing.Size(300, 300)
@@ -132,7 +132,7 @@ Partial Class RConfigForm
 
     End Sub
     Friend WithEvents RPathLabel As System.Windows.Forms.Label
-    Friend WithEvents RpathTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents RPathTextBox As System.Windows.Forms.TextBox
     Friend WithEvents RPathButton As System.Windows.Forms.Button
     Friend WithEvents RPathOpenFileDialog As System.Windows.Forms.OpenFileDialog
     Friend WithEvents RPathAutoCheckBox As System.Windows.Forms.CheckBox

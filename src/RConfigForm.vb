@@ -33,7 +33,7 @@ Public Class RConfigForm
             My.Settings.isOKRPath = True
             ' Mono's bindings don't follow changes of My.Settings, so the open dialog's box reads the
             ' path again.
-            Me.RpathTextBox.DataBindings("Text").ReadValue()
+            Me.RPathTextBox.DataBindings("Text").ReadValue()
         End If
     End Sub
     ''' <summary>

@@ -29,7 +29,7 @@ Partial Class ShinyConfigForm
         Me.PortLabel = New System.Windows.Forms.Label
         Me.PortNumericUpDown = New System.Windows.Forms.NumericUpDown
         Me.AppDirComboBox = New System.Windows.Forms.ComboBox
-        Me.Label1 = New System.Windows.Forms.Label
+        Me.LaunchBrowserLabel = New System.Windows.Forms.Label
         Me.LaunchBrowserComboBox = New System.Windows.Forms.ComboBox
         CType(Me.PortNumericUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -90,14 +90,14 @@ Partial Class ShinyConfigForm
         Me.AppDirComboBox.TabIndex = 15
         Me.AppDirComboBox.Text = My.MySettings.Default.AppDir
         '
-        'Label1
+        'LaunchBrowserLabel
         '
-        Me.Label1.AutoSize = True
-        Me.Label1.Location = New System.Drawing.Point(12, 84)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(263, 12)
-        Me.Label1.TabIndex = 16
-        Me.Label1.Text = "Launch Browser Automatically(recommended true)"
+        Me.LaunchBrowserLabel.AutoSize = True
+        Me.LaunchBrowserLabel.Location = New System.Drawing.Point(12, 84)
+        Me.LaunchBrowserLabel.Name = "LaunchBrowserLabel"
+        Me.LaunchBrowserLabel.Size = New System.Drawing.Size(263, 12)
+        Me.LaunchBrowserLabel.TabIndex = 16
+        Me.LaunchBrowserLabel.Text = "Launch Browser Automatically(recommended true)"
         '
         'LaunchBrowserComboBox
         '
@@ -115,7 +115,7 @@ Partial Class ShinyConfigForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(284, 262)
         Me.Controls.Add(Me.LaunchBrowserComboBox)
-        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.LaunchBrowserLabel)
         Me.Controls.Add(Me.AppDirComboBox)
         Me.Controls.Add(Me.PortNumericUpDown)
         Me.Controls.Add(Me.PortLabel)
@@ -138,6 +138,6 @@ Partial Class ShinyConfigForm
     Friend WithEvents PortLabel As System.Windows.Forms.Label
     Friend WithEvents PortNumericUpDown As System.Windows.Forms.NumericUpDown
     Friend WithEvents AppDirComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents LaunchBrowserLabel As System.Windows.Forms.Label
     Friend WithEvents LaunchBrowserComboBox As System.Windows.Forms.ComboBox
 End Class
